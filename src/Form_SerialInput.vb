@@ -5,7 +5,7 @@ Public Class Form_SerialInput
         Common.ParamAcc.old_serial_number = Me.TextBox_SNInput.Text
         ' Last seven characters are the number; e.g. "A0001234" becomes "A1235", since ToString
         ' drops leading zeros.
-        Dim strTargetNumber As String = Right(Common.ParamAcc.serial_number, 7)
+        Dim strTargetNumber As String = Strings.Right(Common.ParamAcc.serial_number, 7)
         Dim intTargetNumber As Integer
         Try
             intTargetNumber = Integer.Parse(strTargetNumber)
@@ -17,7 +17,7 @@ Public Class Form_SerialInput
         End Try
         intTargetNumber = intTargetNumber + 1
         strTargetNumber = intTargetNumber.ToString
-        Dim first_str As String = Left(Common.ParamAcc.serial_number, 1)
+        Dim first_str As String = Strings.Left(Common.ParamAcc.serial_number, 1)
         Common.ParamAcc.serial_number = first_str & strTargetNumber
         My.Settings.SN_memo = Common.ParamAcc.serial_number
         Me.Close()

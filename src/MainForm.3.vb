@@ -5,7 +5,6 @@ Partial Public Class MainForm
 
 #Region " Private Definitions "
 
-    Private Const inputMakerStr As String = "  ZEPHYR"
 
 #End Region
 

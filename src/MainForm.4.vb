@@ -4,7 +4,6 @@ Imports PELVENIA.Common
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Const inputMakerStr As String = "  NORVEX"
     ''' <summary>
     ''' Pairs the text shown in a list with the value written for it.
     ''' </summary>
@@ -346,6 +345,11 @@ Partial Public Class MainForm
         e.Graphics.DrawImage(Logo, New Rectangle(0, 0, Logo.Width, Logo.Height), 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, ia)
     End Sub
 
+    ' True while one display list takes an item out of the other. Under Mono, removing an item
+    ' that lies before the selected one raises SelectedIndexChanged, which would start a swap of
+    ' its own; the handlers ignore that event.
+    Private DispItemSwapping As Boolean
+
     ''' <summary>
     ''' Keeps the two display items different: an entry picked here that is also offered in list 2
     ''' is taken out of list 2, and the previous pick goes back to the end of list 2. SelectIndex1
@@ -356,11 +360,14 @@ Partial Public Class MainForm
         Dim ptr, i As Integer
         Dim str As String
 
+        If DispItemSwapping Then Exit Sub
         ptr = DispItem1ComboBox.SelectedIndex
         str = CStr(DispItem1ComboBox.Items.Item(ptr))
         If DispItem2ComboBox.Items.Contains(str) = True Then
             ' 不許可
+            DispItemSwapping = True
             DispItem2ComboBox.Items.Remove(str)
+            DispItemSwapping = False
             DispItem2ComboBox.Items.Add(SelectCbArray(SelectIndex1).str)
             For i = 0 To 5
                 If str = SelectCbArray(i).str Then
@@ -378,11 +385,14 @@ Partial Public Class MainForm
         Dim ptr, i As Integer
         Dim str As String
 
+        If DispItemSwapping Then Exit Sub
         ptr = DispItem2ComboBox.SelectedIndex
         str = CStr(DispItem2ComboBox.Items.Item(ptr))
         If DispItem1ComboBox.Items.Contains(str) = True Then
             ' 不許可
+            DispItemSwapping = True
             DispItem1ComboBox.Items.Remove(str)
+            DispItemSwapping = False
             DispItem1ComboBox.Items.Add(SelectCbArray(SelectIndex2).str)
             For i = 0 To 5
                 If str = SelectCbArray(i).str Then
