@@ -1,7 +1,5 @@
 ' Stand-in for the myTextBox control library, which is not to be had: a TextBox whose
 ' PermitChars limits the characters that can be typed into it.
-Imports System.Windows.Forms
-
 Public Class myTextBox
     Inherits TextBox
 
