@@ -130,7 +130,7 @@ Module DiskIo
     Public Function DiskFormat(ByVal hWnd As IntPtr, ByVal Drive As String) As Integer
         If Drive = "" OrElse Not MakeDiskList().Contains(Drive) Then Return ErrNoDevice
         If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Return -1
-        ' Drive 0 is A:; &HFFFF is the default format, and options 0 a quick format off.
+        ' Drive 0 is A:, &HFFFF asks for the default format, and 0 sets no options.
         Return SHFormatDrive(hWnd, Asc(UCase(Drive)) - Asc("A"), &HFFFF, 0)
     End Function
 
