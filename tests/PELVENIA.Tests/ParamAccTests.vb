@@ -5,7 +5,7 @@ Imports PELVENIA.Common
 Public Class ParamAccTests
 
     ' A zero-filled image of the three sectors that the read sequence touches.
-    Private Shared Function NewImage() As String
+    Friend Shared Function NewImage() As String
         Dim path As String = IO.Path.GetTempFileName()
         IO.File.WriteAllBytes(path, New Byte(1535) {})
         Return path
