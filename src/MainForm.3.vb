@@ -53,8 +53,11 @@ Partial Public Class MainForm
             For i = 0 To 5
                 If Prm.dispItem1 = SelectCbArray(i).val Then
                     ' Each display-item list holds only part of SelectCbArray, so the position is
-                    ' found by text rather than by i. If the text is not in the list, IndexOf
-                    ' gives -1 and the combo is left with no selection.
+                    ' found by text rather than by i. List 1 lacks the entry that list 2 shows, so
+                    ' list 2 first moves to its next entry, which gives that entry back to list 1.
+                    If DispItem1ComboBox.Items.Contains(SelectCbArray(i).str) = False Then
+                        DispItem2ComboBox.SelectedIndex = (DispItem2ComboBox.SelectedIndex + 1) Mod DispItem2ComboBox.Items.Count
+                    End If
                     DispItem1ComboBox.SelectedIndex = DispItem1ComboBox.Items.IndexOf(SelectCbArray(i).str)
                     Exit For
                 End If

@@ -186,6 +186,21 @@ Public Class FormTests
         Assert.Equal(CByte(Asc("A")), got.dataId.data000)
         Assert.Equal(CUShort(7), got.dispForm)
         Assert.Equal(CByte(Asc("F")), got.fileName.data000)
+
+        ' Swapped default items, as the window writes them after a swap: read and written back.
+        got.dispItem1 = 1
+        got.dispItem2 = 0
+        Assert.Equal(0, ParamAcc.SetParameter(path, got))
+        Using form As MainForm = ShowMainForm(path)
+            Assert.Equal(Global.PELVENIA.My.Resources.SelectItemHumidity, form.DispItem1ComboBox.Text)
+            Assert.Equal(Global.PELVENIA.My.Resources.SelectItemTemperature1, form.DispItem2ComboBox.Text)
+            Assert.False(form.DispItem1ComboBox.Items.Contains(form.DispItem2ComboBox.Text))
+            Assert.False(form.DispItem2ComboBox.Items.Contains(form.DispItem1ComboBox.Text))
+            form.btnSetting.PerformClick()
+        End Using
+        Assert.Equal(0, ParamAcc.GetParameter(path, got))
+        Assert.Equal(CUShort(1), got.dispItem1)
+        Assert.Equal(CUShort(0), got.dispItem2)
         IO.File.Delete(path)
     End Sub
 
