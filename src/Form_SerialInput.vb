@@ -3,8 +3,8 @@ Public Class Form_SerialInput
         Dim Form_SerialInput As New Form_SerialInput
         Common.ParamAcc.serial_number = Me.TextBox_SNInput.Text
         Common.ParamAcc.old_serial_number = Me.TextBox_SNInput.Text
-        ' Last seven characters are the number; e.g. "A0001234" becomes "A1235", since ToString
-        ' drops leading zeros.
+        ' Last seven characters are the number; e.g. "A0001234" becomes "A0001235", written back
+        ' with seven digits.
         Dim strTargetNumber As String = Strings.Right(Common.ParamAcc.serial_number, 7)
         Dim intTargetNumber As Integer
         Try
@@ -16,7 +16,7 @@ Public Class Form_SerialInput
             Exit Sub
         End Try
         intTargetNumber = intTargetNumber + 1
-        strTargetNumber = intTargetNumber.ToString
+        strTargetNumber = intTargetNumber.ToString("0000000")
         Dim first_str As String = Strings.Left(Common.ParamAcc.serial_number, 1)
         Common.ParamAcc.serial_number = first_str & strTargetNumber
         My.Settings.SN_memo = Common.ParamAcc.serial_number

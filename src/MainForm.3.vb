@@ -299,8 +299,8 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' SelectedDisk is left unchanged if no drive is listed or the dialog is cancelled. The caller
-    ''' treats an empty value as "no disk".
+    ''' SelectedDisk is left unchanged if no drive is listed, the list call fails or the dialog is
+    ''' cancelled. The caller treats an empty value as "no disk".
     ''' </summary>
     Private Sub SelectDisk()
 
@@ -310,7 +310,11 @@ Partial Public Class MainForm
         Dim ds As New DiskSelectDlg
 
         ' 1 または 2 本体のドライブ名一覧を求める
-        drlist = Common.DiskIo.MakeDiskList() ' Diskが無ければ例外が発生する
+        Try
+            drlist = Common.DiskIo.MakeDiskList() ' Diskが無ければ例外が発生する
+        Catch
+            drlist = New System.Collections.ArrayList
+        End Try
 
         ' 3 ダイアログのドライブセレクトコンボボックスの中身作成
         For Each drive In drlist

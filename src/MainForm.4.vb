@@ -38,6 +38,7 @@ Partial Public Class MainForm
         ' -12 is the result reported as no device present.
         If ptr = -12 Then
             MessageBox.Show(My.Resources.MsgNoDevice, My.Resources.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End If
 
         ' 計測モード
@@ -257,6 +258,7 @@ Partial Public Class MainForm
         '' ダイアログを表示する
         SerialNoForm = New Form_SerialInput
         SerialNoForm.ShowDialog()
+        SerialNoForm.Dispose()
         ' The serial written comes from the dialog through ParamAcc.old_serial_number and replaces
         ' whatever the box held.
         inputSerialNumberTextBox.Text = ParamAcc.old_serial_number
@@ -338,11 +340,12 @@ Partial Public Class MainForm
 
     Private Sub picbLogo_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picbLogo.Paint
         ' ピクチャーボックスへ書き込み
-        Dim ia As New System.Drawing.Imaging.ImageAttributes()
+        Using ia As New System.Drawing.Imaging.ImageAttributes()
 
-        ' The top-left pixel's colour is drawn as transparent across the whole logo.
-        ia.SetColorKey(Logo.GetPixel(0, 0), Logo.GetPixel(0, 0))
-        e.Graphics.DrawImage(Logo, New Rectangle(0, 0, Logo.Width, Logo.Height), 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, ia)
+            ' The top-left pixel's colour is drawn as transparent across the whole logo.
+            ia.SetColorKey(Logo.GetPixel(0, 0), Logo.GetPixel(0, 0))
+            e.Graphics.DrawImage(Logo, New Rectangle(0, 0, Logo.Width, Logo.Height), 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, ia)
+        End Using
     End Sub
 
     ' True while one display list takes an item out of the other. Under Mono, removing an item

@@ -819,7 +819,7 @@ LABEL_CLOSE:
     ''' Edits Prm in place (ByRef) and returns True only when no field was out of range. Every test
     ''' runs, so a single call repairs all out-of-range fields, not just the first one found. Apart
     ''' from the four Limit*_val2 Integers, the tested fields are unsigned, so only an upper bound
-    ''' can be exceeded.
+    ''' can be exceeded, and month and day below 1 as well.
     ''' </summary>
     Public Function CheckParameter(ByRef Prm As Parameter) As Boolean
 
@@ -850,8 +850,8 @@ LABEL_CLOSE:
         ' year is a Byte, so the stored range is 0..255; this test narrows it to two digits. For
         ' example, 120 becomes 0.
         If Prm.year > 99 Then Prm.year = 0 : Result = False                     '年                 (0..99)
-        If Prm.month > 12 Then Prm.month = 1 : Result = False                   '月                 (1..12)
-        If Prm.day > 31 Then Prm.day = 1 : Result = False                       '日                 (1..31)
+        If Prm.month < 1 Or Prm.month > 12 Then Prm.month = 1 : Result = False  '月                 (1..12)
+        If Prm.day < 1 Or Prm.day > 31 Then Prm.day = 1 : Result = False        '日                 (1..31)
         If Prm.hour > 23 Then Prm.hour = 0 : Result = False                     '時                 (0..23)
         If Prm.min > 59 Then Prm.min = 0 : Result = False                       '分                 (0..59)
         If Prm.sec > 59 Then Prm.sec = 0 : Result = False                       '秒                 (0..59)

@@ -58,6 +58,8 @@ Public Class FormTests
         prm.id.data001 = Asc("D")
         prm.Limit1_Lo_val1 = 1
         prm.Limit1_Lo_val2 = -1234
+        prm.month = 1
+        prm.day = 1
         prm.LcdLuminance = 30
         prm.dispForm = 7
         prm.fileName.data000 = Asc("F")
@@ -204,16 +206,45 @@ Public Class FormTests
         IO.File.Delete(path)
     End Sub
 
+    ' Presses Format in factory mode with the given drive picked.
+    Private Shared Sub Format(ByVal disk As String)
+        Using form As MainForm = ShowMainForm(disk)
+            SetPrivate(form, "ActMode", 2)
+            GetType(MainForm).GetMethod("btnFmt_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.btnFmt, EventArgs.Empty})
+        End Using
+    End Sub
+
+    Private Shared Sub Run(ByVal command As String, ByVal arguments As String)
+        Using p As Process = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False})
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FormatWritesTheDefaultsAndTheTypedSerial()
         Dim path As String = LoggerImage()
         SerialToType = "A00000041"
-        Using form As MainForm = ShowMainForm(path)
-            SetPrivate(form, "ActMode", 2)
-            GetType(MainForm).GetMethod("btnFmt_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form.btnFmt, EventArgs.Empty})
-        End Using
-
         Dim got As New ParamAcc.Parameter
+
+        ' A drive the system does not list is no device: Format stops after its message.
+        Format(path)
+        Assert.Equal(0, ParamAcc.GetParameter(path, got))
+        Assert.Equal(CUShort(2), got.measMode)
+        Assert.Equal("", TextOf(got.serialNumber))
+
+        ' The image bound onto a mount point under /media/ (this needs root) is a listed drive.
+        Dim drive As String = "/media/PELVENIA-TEST"
+        IO.Directory.CreateDirectory("/media")
+        IO.File.WriteAllBytes(drive, {})
+        Run("mount", "--bind " & path & " " & drive)
+        Try
+            Format(drive)
+        Finally
+            Run("umount", drive)
+            IO.File.Delete(drive)
+        End Try
+
         Assert.Equal(0, ParamAcc.GetParameter(path, got))
         Assert.Equal(CUShort(0), got.measMode)
         Assert.Equal(CUShort(60), got.interval)
@@ -231,7 +262,7 @@ Public Class FormTests
         Assert.Equal("AD-1687", TextOf(got.modelName))
         Assert.Equal(CUShort(1), got.dispOn)
         Assert.Equal(1.0F, got.adjustVal3a)
-        Assert.Equal("A42", Global.PELVENIA.My.Settings.SN_memo)
+        Assert.Equal("A0000042", Global.PELVENIA.My.Settings.SN_memo)
         IO.File.Delete(path)
     End Sub
 
