@@ -96,7 +96,7 @@ Partial Public Class MainForm
         rbtunLimit1_hi_on.Checked = False
         rbtunLimit1_hi_off.Checked = True
         LimitTextBox1Hi.Text = limitInitStr
-        rbtunLimit1__lo_on.Checked = False
+        rbtunLimit1_lo_on.Checked = False
         rbtunLimit1_lo_off.Checked = True
         LimitTextBox1Lo.Text = limitInitStr
         rbtunLimit2_hi_on.Checked = False
@@ -233,7 +233,7 @@ Partial Public Class MainForm
         ' 1 only when the "on" button is checked.
         prmStruct.Limit1_Hi_val2 = Integer.Parse(Single.Parse(LimitTextBox1Hi.Text) * 10)
 
-        If rbtunLimit1__lo_on.Checked = False Then
+        If rbtunLimit1_lo_on.Checked = False Then
             prmStruct.Limit1_Lo_val1 = 0
         Else
             prmStruct.Limit1_Lo_val1 = 1

@@ -285,7 +285,7 @@ Partial Public Class MainForm
         LimitTextBox1Hi.MaxLength = 7
         LimitTextBox1Hi.PermitChars = flotCharactor
         'LOW
-        rbtunLimit1__lo_on.Checked = False
+        rbtunLimit1_lo_on.Checked = False
         rbtunLimit1_lo_off.Checked = True
         LimitTextBox1Lo.Text = limitInitStr
         LimitTextBox1Lo.MaxLength = 7

@@ -134,10 +134,10 @@ Partial Public Class MainForm
 
             'Limit value1 Lo  20101209add[MB-01-001-05]
             If Prm.Limit1_Lo_val1 = 1 Then
-                rbtunLimit1__lo_on.Checked = True
+                rbtunLimit1_lo_on.Checked = True
                 rbtunLimit1_lo_off.Checked = False
             Else
-                rbtunLimit1__lo_on.Checked = False
+                rbtunLimit1_lo_on.Checked = False
                 rbtunLimit1_lo_off.Checked = True
             End If
 
@@ -578,7 +578,7 @@ Partial Public Class MainForm
         rbtunLimit1_hi_off.Checked = True
         LimitTextBox1Hi.Text = limitInitStr
 
-        rbtunLimit1__lo_on.Checked = False
+        rbtunLimit1_lo_on.Checked = False
         rbtunLimit1_lo_off.Checked = True
         LimitTextBox1Lo.Text = limitInitStr
 
@@ -727,7 +727,7 @@ Partial Public Class MainForm
 
         'Limit value1 Lo
         '' 20110303add[MB-02-01-12]
-        If rbtunLimit1__lo_on.Checked = False Then
+        If rbtunLimit1_lo_on.Checked = False Then
             prm.Limit1_Lo_val1 = 0
         Else
             prm.Limit1_Lo_val1 = 1

@@ -54,8 +54,8 @@ Partial Class MainForm
         Me.rbtunLimit1_hi_off = New System.Windows.Forms.RadioButton
         Me.LimitTextBox1Hi = New myTextBox.myTextBox
         Me.lbLimit1Lo = New System.Windows.Forms.Label
-        Me.rbtunLimit1_lo_on = New System.Windows.Forms.Panel
-        Me.rbtunLimit1__lo_on = New System.Windows.Forms.RadioButton
+        Me.Panel4 = New System.Windows.Forms.Panel
+        Me.rbtunLimit1_lo_on = New System.Windows.Forms.RadioButton
         Me.rbtunLimit1_lo_off = New System.Windows.Forms.RadioButton
         Me.LimitTextBox1Lo = New myTextBox.myTextBox
         Me.lbLimit2Hi = New System.Windows.Forms.Label
@@ -112,7 +112,7 @@ Partial Class MainForm
         Me.Panel1.SuspendLayout()
         Me.TableLayoutPanel3.SuspendLayout()
         Me.Panel5.SuspendLayout()
-        Me.rbtunLimit1_lo_on.SuspendLayout()
+        Me.Panel4.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.Panel3.SuspendLayout()
         Me.FactorySettingParam.SuspendLayout()
@@ -509,7 +509,7 @@ Partial Class MainForm
         Me.TableLayoutPanel3.Controls.Add(Me.Panel5, 1, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.LimitTextBox1Hi, 2, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.lbLimit1Lo, 3, 0)
-        Me.TableLayoutPanel3.Controls.Add(Me.rbtunLimit1_lo_on, 4, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.Panel4, 4, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.LimitTextBox1Lo, 5, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.lbLimit2Hi, 0, 1)
         Me.TableLayoutPanel3.Controls.Add(Me.Panel2, 1, 1)
@@ -573,23 +573,23 @@ Partial Class MainForm
         Me.lbLimit1Lo.TabIndex = 3
         Me.lbLimit1Lo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
+        'Panel4
+        '
+        Me.Panel4.Controls.Add(Me.rbtunLimit1_lo_off)
+        Me.Panel4.Controls.Add(Me.rbtunLimit1_lo_on)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.Margin = New System.Windows.Forms.Padding(0)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.TabIndex = 4
+        '
         'rbtunLimit1_lo_on
         '
-        Me.rbtunLimit1_lo_on.Controls.Add(Me.rbtunLimit1_lo_off)
-        Me.rbtunLimit1_lo_on.Controls.Add(Me.rbtunLimit1__lo_on)
-        Me.rbtunLimit1_lo_on.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.rbtunLimit1_lo_on.Margin = New System.Windows.Forms.Padding(0)
+        Me.rbtunLimit1_lo_on.Location = New System.Drawing.Point(3, 3)
         Me.rbtunLimit1_lo_on.Name = "rbtunLimit1_lo_on"
-        Me.rbtunLimit1_lo_on.TabIndex = 4
-        '
-        'rbtunLimit1__lo_on
-        '
-        Me.rbtunLimit1__lo_on.Location = New System.Drawing.Point(3, 3)
-        Me.rbtunLimit1__lo_on.Name = "rbtunLimit1__lo_on"
-        Me.rbtunLimit1__lo_on.Size = New System.Drawing.Size(55, 22)
-        Me.rbtunLimit1__lo_on.TabIndex = 0
-        Me.rbtunLimit1__lo_on.Text = "ON"
-        Me.rbtunLimit1__lo_on.UseVisualStyleBackColor = True
+        Me.rbtunLimit1_lo_on.Size = New System.Drawing.Size(55, 22)
+        Me.rbtunLimit1_lo_on.TabIndex = 0
+        Me.rbtunLimit1_lo_on.Text = "ON"
+        Me.rbtunLimit1_lo_on.UseVisualStyleBackColor = True
         '
         'rbtunLimit1_lo_off
         '
@@ -1024,7 +1024,7 @@ Partial Class MainForm
         Me.FactorySettingParam.ResumeLayout(False)
         Me.Panel3.ResumeLayout(False)
         Me.Panel2.ResumeLayout(False)
-        Me.rbtunLimit1_lo_on.ResumeLayout(False)
+        Me.Panel4.ResumeLayout(False)
         Me.Panel5.ResumeLayout(False)
         Me.TableLayoutPanel3.ResumeLayout(False)
         Me.Panel1.ResumeLayout(False)
@@ -1106,12 +1106,12 @@ Partial Class MainForm
     Friend WithEvents rbtunLimit2_lo_on As System.Windows.Forms.RadioButton
     Friend WithEvents lbLimit1Hi As System.Windows.Forms.Label
     Friend WithEvents lbLimit1Lo As System.Windows.Forms.Label
-    Friend WithEvents rbtunLimit1_lo_on As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents Panel5 As System.Windows.Forms.Panel
     Friend WithEvents rbtunLimit1_hi_off As System.Windows.Forms.RadioButton
     Friend WithEvents rbtunLimit1_hi_on As System.Windows.Forms.RadioButton
     Friend WithEvents rbtunLimit1_lo_off As System.Windows.Forms.RadioButton
-    Friend WithEvents rbtunLimit1__lo_on As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtunLimit1_lo_on As System.Windows.Forms.RadioButton
     Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel9 As System.Windows.Forms.TableLayoutPanel

@@ -142,7 +142,7 @@ Public Class FormTests
             Assert.Equal(Global.PELVENIA.My.Resources.SelectItemTemperature2, form.DispItem2ComboBox.Text)
             Assert.Equal(1, form.TempUnitComboBox.SelectedIndex)
             Assert.Equal("ID", form.inputIdTextBox.Text.TrimEnd(ChrW(0)))
-            Assert.True(form.rbtunLimit1__lo_on.Checked)
+            Assert.True(form.rbtunLimit1_lo_on.Checked)
             Assert.Equal("-0123.4", form.LimitTextBox1Lo.Text)
             Assert.Equal("30", form.cbLcdLuminance.Text)
         End Using
