@@ -35,8 +35,7 @@ Partial Public Class MainForm
         Dim currentDt As DateTime
 
         ptr = DiskIo.DiskFormat(Handle, SelectedDisk)
-        ' -12 is the result reported as no device present.
-        If ptr = -12 Then
+        If ptr = DiskIo.ErrNoDevice Then
             MessageBox.Show(My.Resources.MsgNoDevice, My.Resources.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -372,7 +371,7 @@ Partial Public Class MainForm
             DispItem2ComboBox.Items.Remove(str)
             DispItemSwapping = False
             DispItem2ComboBox.Items.Add(SelectCbArray(SelectIndex1).str)
-            For i = 0 To 5
+            For i = 0 To MaxSelectItem
                 If str = SelectCbArray(i).str Then
                     SelectIndex1 = i
                 End If
@@ -397,7 +396,7 @@ Partial Public Class MainForm
             DispItem1ComboBox.Items.Remove(str)
             DispItemSwapping = False
             DispItem1ComboBox.Items.Add(SelectCbArray(SelectIndex2).str)
-            For i = 0 To 5
+            For i = 0 To MaxSelectItem
                 If str = SelectCbArray(i).str Then
                     SelectIndex2 = i
                 End If
@@ -413,16 +412,16 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub cbMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMode.SelectedIndexChanged
         If (cbMode.SelectedIndex = 0) OrElse (cbMode.SelectedIndex = 1) Then
-            If (cbIntvTime.SelectedIndex = 15) Then
+            If (cbIntvTime.SelectedIndex = HiSpeedIndex) Then
                 cbIntvTime.SelectedIndex = 0
             End If
-            If cbIntvTime.Items.Contains(intarvalVal(15).str) = True Then
+            If cbIntvTime.Items.Contains(intarvalVal(HiSpeedIndex).str) = True Then
                 ' 不許可
-                cbIntvTime.Items.Remove(intarvalVal(15).str)
+                cbIntvTime.Items.Remove(intarvalVal(HiSpeedIndex).str)
             End If
         Else
-            If cbIntvTime.Items.Contains(intarvalVal(15).str) = False Then
-                cbIntvTime.Items.Add(intarvalVal(15).str)
+            If cbIntvTime.Items.Contains(intarvalVal(HiSpeedIndex).str) = False Then
+                cbIntvTime.Items.Add(intarvalVal(HiSpeedIndex).str)
             End If
         End If
     End Sub

@@ -18,10 +18,10 @@ Partial Public Class MainForm
     ''' VB array bounds are upper indexes, so these arrays hold 6, 16, 6 and 4 entries. Each must
     ''' match the number of items added to its combo box.
     ''' </summary>
-    Dim SelectCbArray(5) As strVal
-    Dim intarvalVal(15) As strVal
-    Dim PowerOffVal(5) As strVal
-    Dim dispOnVal(3) As strVal
+    Dim SelectCbArray(MaxSelectItem) As strVal
+    Dim intarvalVal(MaxIntervalItem) As strVal
+    Dim PowerOffVal(MaxPowerOffItem) As strVal
+    Dim dispOnVal(MaxDispOnItem) As strVal
 
     ''' <summary>
     ''' New Char(65) gives 66 elements: 26 lower-case letters, 26 upper-case letters, 10 digits, and
@@ -114,8 +114,8 @@ Partial Public Class MainForm
         intarvalVal(14).str = My.Resources.Common60Min
         intarvalVal(14).val = 3600
         ' HI-SPEED is the only interval with val 0 and the only label not taken from resources.
-        intarvalVal(15).str = "HI-SPEED"
-        intarvalVal(15).val = 0
+        intarvalVal(HiSpeedIndex).str = "HI-SPEED"
+        intarvalVal(HiSpeedIndex).val = 0
 
         ' Items are added in array order, so the combo index equals the intarvalVal index and its
         ' .val is the interval in seconds.
@@ -134,7 +134,7 @@ Partial Public Class MainForm
         cbIntvTime.Items.Add(intarvalVal(12).str)
         cbIntvTime.Items.Add(intarvalVal(13).str)
         cbIntvTime.Items.Add(intarvalVal(14).str)
-        cbIntvTime.Items.Add(intarvalVal(15).str)
+        cbIntvTime.Items.Add(intarvalVal(HiSpeedIndex).str)
 
         ' Index 7 is intarvalVal(7), which is 60 seconds.
         cbIntvTime.SelectedIndex = 7
@@ -267,7 +267,7 @@ Partial Public Class MainForm
 
         'ID
         inputIdTextBox.Text = inputIdStr
-        inputIdTextBox.MaxLength = 8
+        inputIdTextBox.MaxLength = myStringLength_8moji
         inputIdTextBox.PermitChars = permissionCharactor
 
         'LCD Luminance

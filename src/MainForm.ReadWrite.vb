@@ -39,7 +39,7 @@ Partial Public Class MainForm
             cbMode.SelectedIndex = Prm.measMode
 
             'Interval time   20101209addd[MB-01-001-06]
-            For i = 0 To 15
+            For i = 0 To MaxIntervalItem
                 ' The device stores the interval as a table value, not a list position, so the
                 ' matching entry is searched for. If no entry matches, the previous selection is
                 ' kept. The loop assumes intarvalVal has at least 16 entries.
@@ -50,7 +50,7 @@ Partial Public Class MainForm
             Next
 
             'Display item
-            For i = 0 To 5
+            For i = 0 To MaxSelectItem
                 If Prm.dispItem1 = SelectCbArray(i).val Then
                     ' Each display-item list holds only part of SelectCbArray, so the position is
                     ' found by text rather than by i. List 1 lacks the entry that list 2 shows, so
@@ -63,7 +63,7 @@ Partial Public Class MainForm
                 End If
             Next
 
-            For i = 0 To 5
+            For i = 0 To MaxSelectItem
                 If Prm.dispItem2 = SelectCbArray(i).val Then
                     DispItem2ComboBox.SelectedIndex = DispItem2ComboBox.Items.IndexOf(SelectCbArray(i).str)
                     Exit For
@@ -92,7 +92,7 @@ Partial Public Class MainForm
             TerminateComboBox.SelectedIndex = Prm.terminator
 
             'Power OFF delay time
-            For i = 0 To 5
+            For i = 0 To MaxPowerOffItem
                 If Prm.powerSave = PowerOffVal(i).val Then
                     PowerOffComboBox.SelectedIndex = i
                     Exit For
@@ -198,7 +198,7 @@ Partial Public Class MainForm
             VipHpfComboBox.SelectedIndex = Prm.highPass
 
             ' Display ON Time  20101209add[MB-01-001-11]
-            For i = 0 To 3
+            For i = 0 To MaxDispOnItem
                 If Prm.dispOn = dispOnVal(i).val Then
                     DisplayTimeComboBox.SelectedIndex = i
                     Exit For

@@ -21,7 +21,7 @@ Module DiskIo
     Private Const ErrUnlock As Integer = -5
     Private Const ErrClose As Integer = -6
     ' btnFmt_Click reports this code as no device.
-    Private Const ErrNoDevice As Integer = -12
+    Public Const ErrNoDevice As Integer = -12
 
     Private Volume As FileStream
 
