@@ -1,6 +1,5 @@
 Public Class Form_SerialInput
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim Form_SerialInput As New Form_SerialInput
         Common.ParamAcc.serial_number = Me.TextBox_SNInput.Text
         Common.ParamAcc.old_serial_number = Me.TextBox_SNInput.Text
         ' Last seven characters are the number; e.g. "A0001234" becomes "A0001235", written back

@@ -26,7 +26,7 @@ Partial Public Class MainForm
         Dim len As Integer
         Dim SerialNoForm As Form_SerialInput
         Dim prmStruct As ParamAcc.Parameter
-        Dim ptr As Integer
+        Dim formatResult As Integer
         ' Both buffers are 10 bytes (0 to 9) to match the 10-byte fields. bytebuff is replaced by
         ' each GetBytes call.
         Dim bytebuff(9) As Byte
@@ -34,8 +34,8 @@ Partial Public Class MainForm
         Dim result As Integer
         Dim currentDt As DateTime
 
-        ptr = DiskIo.DiskFormat(Handle, SelectedDisk)
-        If ptr = DiskIo.ErrNoDevice Then
+        formatResult = DiskIo.DiskFormat(Handle, SelectedDisk)
+        If formatResult = DiskIo.ErrNoDevice Then
             MessageBox.Show(My.Resources.MsgNoDevice, My.Resources.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -277,7 +277,7 @@ Partial Public Class MainForm
         ' The serial loop filled byte 8, but the maker and model loops below write only bytes 0 to
         ' 7, so byte 8 is cleared here or the last serial character would carry into both names.
         ' Byte 9 is never written and stays 0.
-        byArray(8) = CByte(0)
+        byArray(8) = 0
         bytebuff = System.Text.Encoding.ASCII.GetBytes(inputMakerNameTextBox.Text)
         len = bytebuff.Length
         For i = 0 To 7

@@ -218,20 +218,20 @@ Partial Public Class MainForm
             adjustValTextBox4a.Text = Prm.adjustVal4a.ToString("0.000")
 
             ' Adjust b1　小数点以下1 20101125addd
-            fval = Single.Parse(CInt(Prm.adjustVal1b)) / 10
+            fval = Single.Parse(Prm.adjustVal1b) / 10
             ' Offset b is stored in tenths in a Short. For example, -55 is shown as "-005.5".
             adjustValTextBox1b.Text = fval.ToString(adjustBInitStr)
 
             ' Adjust b2　小数点以下1 20101125addd
-            fval = Single.Parse(CInt(Prm.adjustVal2b)) / 10
+            fval = Single.Parse(Prm.adjustVal2b) / 10
             adjustValTextBox2b.Text = fval.ToString(adjustBInitStr)
 
             ' Adjust b3　小数点以下1 20101125addd
-            fval = Single.Parse(CInt(Prm.adjustVal3b)) / 10
+            fval = Single.Parse(Prm.adjustVal3b) / 10
             adjustValTextBox3b.Text = fval.ToString(adjustBInitStr)
 
             ' Adjust b4　小数点以下1 20101125addd
-            fval = Single.Parse(CInt(Prm.adjustVal4b)) / 10
+            fval = Single.Parse(Prm.adjustVal4b) / 10
             adjustValTextBox4b.Text = fval.ToString(adjustBInitStr)
 
         End If
@@ -485,8 +485,7 @@ Partial Public Class MainForm
         Logo = My.Resources.AND_logo_Blue
 
 
-        Dim mode As MODE_NAME = MODE_NAME.UserMode
-        SetType(mode)
+        SetType(MODE_NAME.UserMode)
 
         Call InitControlValue()
 
